@@ -1,5 +1,10 @@
 Namespace Updater
 Class AppStartup
+    Shared Sub Main()
+        Application.EnableVisualStyles()
+        Application.Run(New VALREFEN.EvnoDex.F_Main())
+    End Sub
+
     ''' <summary>
     ''' Reading this may change settings: an empty download path becomes the user profile folder and
     ''' counts as valid. A non-empty path must already exist and is not created.

@@ -237,14 +237,14 @@ Public Class F_Main
 #Region "Downloader Event Handlers"
 
     ''' <summary>
-    ''' Only Enabled and Disabled are logged. Other statuses just refresh the display.
+    ''' Only IdleWait and Stopped are logged. Other statuses just refresh the display.
     ''' </summary>
     Private Sub OnStatusChanged(ByVal status As AudioDownloaderStatus)
         Select Case status
-            Case AudioDownloaderStatus.Enabled
+            Case AudioDownloaderStatus.IdleWait
                 ' Write to the log...
                 LogMessage(StringTable.GetString31())
-            Case AudioDownloaderStatus.Disabled
+            Case AudioDownloaderStatus.Stopped
                 ' Write to the log...
                 LogWarning(StringTable.GetString32())
         End Select
@@ -363,19 +363,19 @@ Public Class F_Main
 
         Select Case _Downloader.Status
 
-            Case AudioDownloaderStatus.Enabled
+            Case AudioDownloaderStatus.IdleWait
 
                 L_DownloadStatus.Text = StringTable.GetString31()
                 L_DownloadStatus.ForeColor = _normalColor
-                ' The error count is appended only while idle and enabled. Downloading and
-                ' retrying show their own text.
+                ' The error count is appended only while idle. Refreshing and downloading show
+                ' their own text.
                 If _totalErrors > 0 Then
                     L_DownloadStatus.Text &= String.Format(StringTable.GetString43(), _totalErrors)
                     L_DownloadStatus.ForeColor = _errorColor
                     B_ViewErrors.Visible = True
                 End If
 
-            Case AudioDownloaderStatus.Downloading
+            Case AudioDownloaderStatus.RefreshingPrograms
 
                 L_DownloadStatus.Text = StringTable.GetString44()
 
@@ -385,9 +385,9 @@ Public Class F_Main
                 B_RefreshProgramList.Enabled = False
                 PB_DownloadThrobber.Visible = True
 
-            ' While retrying, the stop link is shown so the user can cancel. The segment number is
+            ' While downloading, the stop link is shown so the user can cancel. The segment number is
             ' one-based, e.g. 2 done of 5 shows 3.
-            Case AudioDownloaderStatus.Retrying
+            Case AudioDownloaderStatus.DownloadingPrograms
 
                 If _Downloader.CurrentDownload IsNot Nothing Then
                     L_DownloadStatus.Text = String.Format(StringTable.GetString45(), _Downloader.CurrentDownload.Program.Name) &
@@ -403,7 +403,7 @@ Public Class F_Main
                 B_StopStartDownloader.Visible = True
                 PB_DownloadThrobber.Visible = True
 
-            Case AudioDownloaderStatus.Disabled
+            Case AudioDownloaderStatus.Stopped
 
                 L_DownloadStatus.Text = StringTable.GetString48()
                 L_DownloadStatus.ForeColor = _errorColor
@@ -664,6 +664,11 @@ Public Class F_Main
         ' Errors logged while that tab is open are not counted. Reordering the tabs would break
         ' this, the reset below, and the view errors link.
         If TabController1.SelectedIndex <> 1 Then _totalErrors += 1
+        ' With the error log setting on, the error is also appended to a file in the download folder.
+        If Updater.Configuration.Settings.LogErrors Then
+            IO.File.AppendAllText(IO.Path.Combine(Updater.Configuration.Settings.DownloadPath, "EvnoDex Errors.log"),
+                                  Date.Now.ToString() & vbTab & message & Environment.NewLine)
+        End If
     End Sub
 
     Private Sub LV_Logs_Click(sender As Object, e As EventArgs) Handles TabController1.SelectedIndexChanged
@@ -711,7 +716,7 @@ Public Class F_Main
 
     Private Async Sub B_RefreshProgramList_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles B_RefreshProgramList.LinkClicked
 
-        If _Downloader.Status <> AudioDownloaderStatus.Enabled Then
+        If _Downloader.Status <> AudioDownloaderStatus.IdleWait Then
             MessageBox.Show(StringTable.GetString84(), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return
         End If
@@ -1099,7 +1104,7 @@ Public Class F_Main
 
     End Sub
 
-    Private Sub OnCheckForUpdateCompleted(sender As Object, e As AsyncCompletedEventArgs, versionInfo As Updater.UpdateCheckResult) Handles _SoftwareUpdateChecker.CheckForUpdateAsyncCompleted
+    Private Sub OnCheckForUpdateCompleted(sender As Object, e As AsyncCompletedEventArgs, versionInfo As Updater.UpdateCheckResult) Handles _SoftwareUpdateChecker.VersionCheckCompleted
 
         ' Restart the timer.
         Me.UpdateCheckTimer.Start()
