@@ -5,7 +5,7 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build 002_VALREFEN/tests/VALREFEN.EvnoDex.Tests.csproj
 dotnet build 001_VALREFEN/tests/App.Tests.vbproj
-python3 stubs/evnodex_api.py 8711 stubs/data &
+python3 stubs/evnodex_api.py 8711 stubs/data 2>/dev/null &
 stub=$!
 trap 'kill $stub' EXIT
 sleep 1

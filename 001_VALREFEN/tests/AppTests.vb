@@ -119,6 +119,8 @@ Public Class AppTests
             Assert.False(form.Visible)
             Click(form, "ToggleTrayVisibility", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
             Assert.True(form.Visible)
+            ' Mono fails when it removes the balloon of a tray icon that is still shown as the tests end.
+            form.TB_TrayIcon.Visible = False
         End Using
     End Sub
 
@@ -151,12 +153,12 @@ Public Class AppTests
             dialog.Show()
             Assert.Equal({"listener", "news-desk", _folder}, {dialog.TB_EvnoDex_UserName.Text, dialog.TB_EvnoDex_Password.Text, dialog.TB_DownloadFolderPath.Text})
             Assert.False(dialog.B_Apply.Enabled)
-            dialog.TB_StartMinimized.Checked = True
+            dialog.TB_ErrorLog.Checked = True
             dialog.B_Apply.PerformClick()
             Assert.False(dialog.B_Apply.Enabled)
         End Using
         Updater.Configuration.Settings.Reload()
-        Assert.True(Updater.Configuration.Settings.StartMinimized)
+        Assert.True(Updater.Configuration.Settings.LogErrors)
         Assert.Equal(_folder, Updater.Configuration.Settings.DownloadPath)
     End Sub
 End Class

@@ -111,7 +111,7 @@ Public Class F_Settings
         Return Regex.IsMatch(EmailAddress, "^[a-zA-Z][\w\.-]*[a-zA-Z0-9]@[a-zA-Z0-9][\w\.-]*[a-zA-Z0-9]\.[a-zA-Z][a-zA-Z\.]*[a-zA-Z]{2,4}$")
     End Function
 
-    Private Sub TB_SettingsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_StartMinimized.CheckedChanged, TB_EvnoDex_UserName.TextChanged, TB_EvnoDex_Password.TextChanged, TB_DownloadFolderPath.TextChanged
+    Private Sub TB_SettingsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_StartMinimized.CheckedChanged, TB_ErrorLog.CheckedChanged, TB_EvnoDex_UserName.TextChanged, TB_EvnoDex_Password.TextChanged, TB_DownloadFolderPath.TextChanged
         B_Apply.Enabled = True
     End Sub
 
