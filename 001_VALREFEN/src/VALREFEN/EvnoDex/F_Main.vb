@@ -884,6 +884,7 @@ Public Class F_Main
 
         ' Get the downloader to stop.
         _Downloader.Stop()
+        TB_TrayIcon.Visible = False
 
     End Sub
 
