@@ -77,6 +77,17 @@ Public Class AppTests
     End Sub
 
     <Fact>
+    Public Sub TheStartLinkStartsAStoppedDownloader()
+        Using form As F_Main = StartMainWindow()
+            GetType(F_Main).GetProperty("_Downloader", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form).Stop()
+            Assert.Equal("Start", form.B_StopStartDownloader.Text)
+            Click(form, "B_StopStartDownloader_LinkClicked")
+            WaitFor(Function() LogCount(form, "Waiting for the next download.") = 2)
+            Assert.False(form.B_StopStartDownloader.Visible)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AnErrorIsLoggedFirstCountedWrittenToTheErrorLogAndClearedOnTheLogsTab()
         Updater.Configuration.Settings.Password = "wrong"
         Updater.Configuration.Settings.LogErrors = True

@@ -699,7 +699,12 @@ Public Class F_Main
 #Region "Button Events"
 
     Private Sub B_StopStartDownloader_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles B_StopStartDownloader.LinkClicked
-        _Downloader.StopDownloading()
+        ' The link reads Start while the downloader is stopped.
+        If _Downloader.Status = AudioDownloaderStatus.Stopped Then
+            _Downloader.Start()
+        Else
+            _Downloader.StopDownloading()
+        End If
     End Sub
 
     Private Sub B_ViewErrors_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles B_ViewErrors.LinkClicked
@@ -727,8 +732,8 @@ Public Class F_Main
 
         Dim numberOfPrograms As Integer = 0
 
-        ' Only InvalidOperationException is reported directly. Any other exception leaves
-        ' numberOfPrograms at 0, so the user sees the no-programs message below instead.
+        ' Only InvalidOperationException is reported directly. Any other exception is logged and
+        ' counts as a failed refresh, so the user sees the error message below.
         Try
 
             numberOfPrograms = Await _Downloader.UpdateProgramListAsync()
@@ -737,14 +742,17 @@ Public Class F_Main
 
             If TypeOf ex Is InvalidOperationException Then
                 MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Else
+                LogError(ex.Message)
+                numberOfPrograms = -1
             End If
 
         End Try
 
         Me.B_RefreshProgramList.Enabled = True
 
-        ' A zero count covers both an empty list and a swallowed exception. A negative count is
-        ' treated as an error reported by UpdateProgramListAsync.
+        ' A zero count covers both an empty list and a refresh refused as busy. A negative count is
+        ' treated as an error reported by UpdateProgramListAsync or logged above.
         If numberOfPrograms = 0 Then
 
             MessageBox.Show(StringTable.GetString278(), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
