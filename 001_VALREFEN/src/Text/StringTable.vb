@@ -23,7 +23,7 @@ Class StringTable
         Return "Scheduled"
     End Function
     Shared Function GetString22() As String
-        Return "RetrySuccess"
+        Return "DownloadStarted"
     End Function
     Shared Function GetString23() As String
         Return "Refresh"

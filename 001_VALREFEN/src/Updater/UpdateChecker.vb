@@ -36,17 +36,17 @@ Class UpdateChecker
 
     Friend Sub CheckForUpdatesAsync()
         Dim worker As New System.ComponentModel.BackgroundWorker
-        AddHandler worker.DoWork, AddressOf UpdateProgressForm_DoWork
-        AddHandler worker.RunWorkerCompleted, AddressOf UpdateProgressForm_RunWorkerCompleted
+        AddHandler worker.DoWork, AddressOf Worker_DoWork
+        AddHandler worker.RunWorkerCompleted, AddressOf Worker_RunWorkerCompleted
         worker.RunWorkerAsync()
     End Sub
 
 
-    Private Sub UpdateProgressForm_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Worker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
         e.Result = CheckForUpdateInternal()
     End Sub
 
-    Private Sub UpdateProgressForm_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Worker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
         ' This is set whether or not the check failed, so a failed check also resets the elapsed
         ' time.
         lastCheck = DateTime.Now

@@ -26,7 +26,7 @@ Public Class F_Main
     Private ReadOnly ErrorIconName As String = StringTable.GetString19()
     Private ReadOnly DownloadingIconName As String = StringTable.GetString20()
     Private ReadOnly ScheduledIconName As String = StringTable.GetString21()
-    Private ReadOnly RetrySuccessIconName As String = StringTable.GetString22()
+    Private ReadOnly DownloadStartedIconName As String = StringTable.GetString22()
     Private ReadOnly RefreshIconName As String = StringTable.GetString23()
 
     Public Sub New()
@@ -65,7 +65,7 @@ Public Class F_Main
         _imageList.Images.Add(ScheduledIconName, Updater.Properties.icon_scheduled_16)
         ' Shows the same picture as the downloading icon under its own key, so a started download
         ' looks like a queued one.
-        _imageList.Images.Add(RetrySuccessIconName, Updater.Properties.icon_downloading_16)
+        _imageList.Images.Add(DownloadStartedIconName, Updater.Properties.icon_downloading_16)
         _imageList.Images.Add(RefreshIconName, Updater.Properties.icon_refresh_16)
 
         ' Both the large and small lists use the same images, so icons appear in any view mode.
@@ -230,8 +230,8 @@ Public Class F_Main
     Private ReadOnly _successColor As Color = Color.DarkGreen
     Private ReadOnly _normalColor As Color = Color.DarkBlue
     Private ReadOnly _errorColor As Color = Color.Crimson
-    Private ReadOnly _retryColor As Color = Color.ForestGreen
-    Private ReadOnly _manualColor As Color = Color.FromKnownColor(KnownColor.WindowText)
+    Private ReadOnly _attemptSucceededColor As Color = Color.ForestGreen
+    Private ReadOnly _windowTextColor As Color = Color.FromKnownColor(KnownColor.WindowText)
     Private _totalErrors As Integer = 0
 
 #Region "Downloader Event Handlers"
@@ -282,8 +282,8 @@ Public Class F_Main
     Private Sub _Downloader_DownloadStarted(program As AudioProgram)
 
         ' Set and log the status for the program item.
-        Log(RetrySuccessIconName, String.Format(StringTable.GetString35(), program.Name))
-        SetProgramStatus(program.Data.guid, RetrySuccessIconName)
+        Log(DownloadStartedIconName, String.Format(StringTable.GetString35(), program.Name))
+        SetProgramStatus(program.Data.guid, DownloadStartedIconName)
         ' Passing Nothing marks the attempt as in progress, shown in the plain window text colour
         ' until the finish event sets green or red.
         SetProgramLastDownload(program.Data.guid, Date.Now, Nothing)
@@ -530,7 +530,7 @@ Public Class F_Main
                     lvi.SubItems(3).ForeColor = _errorColor
 
                 Else
-                    lvi.SubItems(3).ForeColor = _manualColor
+                    lvi.SubItems(3).ForeColor = _windowTextColor
                 End If
 
             Else
@@ -555,11 +555,11 @@ Public Class F_Main
 
             If success Is Nothing Then
 
-                lvi.SubItems(5).ForeColor = _manualColor
+                lvi.SubItems(5).ForeColor = _windowTextColor
 
             Else
                 ' A finished attempt is green on success and crimson on failure.
-                lvi.SubItems(5).ForeColor = If(success.Value, _retryColor, _errorColor)
+                lvi.SubItems(5).ForeColor = If(success.Value, _attemptSucceededColor, _errorColor)
             End If
 
         End If
@@ -671,7 +671,7 @@ Public Class F_Main
         End If
     End Sub
 
-    Private Sub LV_Logs_Click(sender As Object, e As EventArgs) Handles TabController1.SelectedIndexChanged
+    Private Sub TabController1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabController1.SelectedIndexChanged
         ' Opening the log tab counts as having seen the errors, so the counter is cleared and the
         ' status line drops the error suffix.
         If TabController1.SelectedIndex = 1 Then
@@ -774,7 +774,7 @@ Public Class F_Main
         End If
     End Sub
 
-    Private Sub B_DownloadNow_Click_1(sender As Object, e As EventArgs) Handles B_DownloadNow.Click
+    Private Sub B_DownloadNow_Click(sender As Object, e As EventArgs) Handles B_DownloadNow.Click
 
         ' A manual download is refused while another is running.
         If _Downloader.IsBusy Then
@@ -813,7 +813,7 @@ Public Class F_Main
 
     End Sub
 
-    Private Sub B_Settings_Click_1(sender As Object, e As EventArgs) Handles B_Settings.Click, M_Settings.Click
+    Private Sub B_Settings_Click(sender As Object, e As EventArgs) Handles B_Settings.Click, M_Settings.Click
 
         If _Downloader.IsBusy Then
 
@@ -897,7 +897,7 @@ Public Class F_Main
     End Sub
 
     ' Quit the program from the tray menu
-    Private Sub M_Exit_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles M_Exit.Click
+    Private Sub M_Exit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles M_Exit.Click
         ' This marks a deliberate exit, so the closing handler asks for confirmation instead of
         ' hiding.
         _Exit = True
@@ -932,11 +932,11 @@ Public Class F_Main
 #Region "System Tray Icon Menu"
 
     ' Show or hide the application from the system tray menu
-    Private Sub M_ShowHide_Click_2(ByVal sender As Object, ByVal e As EventArgs) Handles M_ShowHide.Click
+    Private Sub M_ShowHide_Click(ByVal sender As Object, ByVal e As EventArgs) Handles M_ShowHide.Click
         Me.Visible = Not Me.Visible
     End Sub
 
-    Private Sub M_Exit_Click_2(ByVal sender As Object, ByVal e As EventArgs) Handles M_File_Exit.Click
+    Private Sub M_File_Exit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles M_File_Exit.Click
         ' Set that we can exit the application from the main menu (Check form closing)
         _Exit = True
         ' now close the application
@@ -959,16 +959,16 @@ Public Class F_Main
 
     Private Sub ClockTimer_Tick(sender As Object, e As EventArgs) Handles ClockTimer.Tick
 
-        ' When _use24HourClock is set, the clock shows UTC and UTC zone names. Otherwise it shows
+        ' When _useUtc is set, the clock shows UTC and UTC zone names. Otherwise it shows
         ' local time.
-        Dim now2 As Date = If(_use24HourClock, Date.UtcNow, Date.Now)
-        Dim timeZone As TimeZoneInfo = If(_use24HourClock, TimeZoneInfo.Utc, TimeZoneInfo.Local)
+        Dim clockTime As Date = If(_useUtc, Date.UtcNow, Date.Now)
+        Dim timeZone As TimeZoneInfo = If(_useUtc, TimeZoneInfo.Utc, TimeZoneInfo.Local)
 
         ' The daylight name is used only while the shown time falls in daylight saving time.
-        Dim shortName As String = If(timeZone.IsDaylightSavingTime(now2), timeZone.DaylightName, timeZone.StandardName)
+        Dim shortName As String = If(timeZone.IsDaylightSavingTime(clockTime), timeZone.DaylightName, timeZone.StandardName)
 
-        Dim time As String = If(_use12Hour, now2.ToString(StringTable.GetString96()), now2.ToString(StringTable.GetString95()))
-        Dim [date] As Object = now2.ToString(StringTable.GetString97())
+        Dim time As String = If(_use12Hour, clockTime.ToString(StringTable.GetString96()), clockTime.ToString(StringTable.GetString95()))
+        Dim [date] As Object = clockTime.ToString(StringTable.GetString97())
 
         L_CurrentTime.Text = time
         L_CurrentDate.Text = CStr([date])
@@ -1087,10 +1087,10 @@ Public Class F_Main
         ' Ignore for now.
     End Sub
 
-    Private _use24HourClock As Boolean
+    Private _useUtc As Boolean
     Private Sub L_CurrentTimeZone_Click(sender As Object, e As EventArgs) Handles L_CurrentTimeZone.Click
         ' Toggle between local and utc.
-        _use24HourClock = Not _use24HourClock
+        _useUtc = Not _useUtc
         ClockTimer_Tick(Nothing, Nothing)
     End Sub
 
@@ -1113,7 +1113,7 @@ Public Class F_Main
 
     End Sub
 
-    Private Sub OnCheckForUpdateCompleted(sender As Object, e As AsyncCompletedEventArgs, versionInfo As Updater.UpdateCheckResult) Handles _SoftwareUpdateChecker.VersionCheckCompleted
+    Private Sub OnCheckForUpdateCompleted(sender As Object, e As AsyncCompletedEventArgs, result As Updater.UpdateCheckResult) Handles _SoftwareUpdateChecker.VersionCheckCompleted
 
         ' Restart the timer.
         Me.UpdateCheckTimer.Start()
@@ -1126,8 +1126,8 @@ Public Class F_Main
 
         Else
 
-            If versionInfo.HasException Then
-                LogError(String.Format(StringTable.GetString120(), versionInfo.Exception.Message))
+            If result.HasException Then
+                LogError(String.Format(StringTable.GetString120(), result.Exception.Message))
             ElseIf VersionUtility.IsCurrentVersionOlder(_SoftwareUpdateChecker.LastVersionCheckResult) Then
                 P_UpdateWarning.Visible = True
                 LogMessage(String.Format(StringTable.GetString121(), _SoftwareUpdateChecker.LastVersionCheckResult))
@@ -1136,11 +1136,11 @@ Public Class F_Main
             End If
 
             ' Switch the support info.
-            _downloadApiUrl = versionInfo.VersionInfo.api
-            B_About_Phone.Text = versionInfo.SupportInfo.phone
-            B_About_Email.Text = versionInfo.SupportInfo.email
-            B_About_WebSite.Text = versionInfo.SupportInfo.website
-            B_About_SupportSite.Text = versionInfo.SupportInfo.supportsite
+            _downloadApiUrl = result.VersionInfo.api
+            B_About_Phone.Text = result.SupportInfo.phone
+            B_About_Email.Text = result.SupportInfo.email
+            B_About_WebSite.Text = result.SupportInfo.website
+            B_About_SupportSite.Text = result.SupportInfo.supportsite
 
         End If
 
