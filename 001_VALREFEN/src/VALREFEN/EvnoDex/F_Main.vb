@@ -48,7 +48,7 @@ Public Class F_Main
             _SoftwareUpdateChecker = New Updater.UpdateChecker()
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -131,7 +131,7 @@ Public Class F_Main
             UpdateCheckTimer.Start()
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -311,7 +311,7 @@ Public Class F_Main
         Else
             ' Write to the log + UI.
             LogError(String.Format(StringTable.GetString38(), result.Program.Name, result.Exception.Message))
-            Dim message As Object = String.Format(StringTable.GetString39(), result.Program.Name)
+            Dim message As String = String.Format(StringTable.GetString39(), result.Program.Name)
             ' The retry text is added only after at least one retry. It needs NextDownloadTimeUtc
             ' to have a value, since .Value on Nothing throws. The seconds are rounded to a whole
             ' number, e.g. 89.6 s gives 90.
@@ -319,7 +319,7 @@ Public Class F_Main
                 message += String.Format(StringTable.GetString40(), result.Program.AttemptedRetries, result.Program.Data.numberOfRetries) & String.Format(StringTable.GetString41(),
                     CInt((result.Program.NextDownloadTimeUtc - Date.UtcNow).Value.TotalSeconds))
             End If
-            LogWarning(CStr(message))
+            LogWarning(message)
             SetProgramStatus(result.Program.Data.guid, ErrorIconName)
             SetProgramLastDownload(result.Program.Data.guid, Date.Now, False)
         End If
@@ -449,9 +449,7 @@ Public Class F_Main
             ' filenames.
             If program.Segments.Length > 0 Then
 
-                Dim filenames As Object = String.Join(StringTable.GetString50(), program.Segments.Select(Function(segment) segment.filename).ToArray())
-
-                FilenameSubItem.Text = CStr(filenames)
+                FilenameSubItem.Text = String.Join(StringTable.GetString50(), program.Segments.Select(Function(segment) segment.filename).ToArray())
 
             Else
                 ' We don't have enough information to create segments.
@@ -490,11 +488,10 @@ Public Class F_Main
             lvi.SubItems.Add(LastDownloadSubitem)
 
             ' Shows more information about the program via a tooltip.
-            Dim tab As String = CStr(Convert.ToChar(9))
             lvi.ToolTipText = program.Name &
-                          Environment.NewLine & String.Format(StringTable.GetString54(), tab, program.Data.startDateUTC.ToLocalTime()) &
-                          Environment.NewLine & String.Format(StringTable.GetString55(), tab, program.Data.endDateUTC.ToLocalTime()) &
-                          Environment.NewLine & String.Format(StringTable.GetString56(), tab, If(program.Data.HasAudioSegments, CObj(program.Data.audio.Length), StringTable.GetString57()))
+                          Environment.NewLine & String.Format(StringTable.GetString54(), vbTab, program.Data.startDateUTC.ToLocalTime()) &
+                          Environment.NewLine & String.Format(StringTable.GetString55(), vbTab, program.Data.endDateUTC.ToLocalTime()) &
+                          Environment.NewLine & String.Format(StringTable.GetString56(), vbTab, If(program.Data.HasAudioSegments, CObj(program.Data.audio.Length), StringTable.GetString57()))
 
             LV_ProgramList.Items.Add(lvi)
         Next
@@ -634,8 +631,7 @@ Public Class F_Main
 
         If IsCriticalError(errorCode) Then
 
-            Dim message As Object = GetErrorMessage(errorCode)
-            MessageBox.Show(Me, CStr(message), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(Me, GetErrorMessage(errorCode), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
         End If
 
@@ -796,7 +792,7 @@ Public Class F_Main
             End If
 
             ' The row Tag holds the program guid, which is what Download expects.
-            _Downloader.Download(LV_ProgramList.SelectedItems.Cast(Of Object).[Select](Function(item) DirectCast(item, ListViewItem)).[Select](Function(item) CStr(item.Tag)))
+            _Downloader.Download(LV_ProgramList.SelectedItems.Cast(Of ListViewItem).Select(Function(item) CStr(item.Tag)))
 
         Else
 
@@ -879,7 +875,7 @@ Public Class F_Main
         sb.AppendLine()
         sb.AppendLine(StringTable.GetString92())
 
-        Dim exitClicked As Object = (MessageBox.Show(Me, sb.ToString(), StringTable.GetString93(), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes)
+        Dim exitClicked As Boolean = (MessageBox.Show(Me, sb.ToString(), StringTable.GetString93(), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes)
 
         If Not exitClicked Then
             ' The user has selected to continue working, if the exit was from the menu system
@@ -968,10 +964,9 @@ Public Class F_Main
         Dim shortName As String = If(timeZone.IsDaylightSavingTime(clockTime), timeZone.DaylightName, timeZone.StandardName)
 
         Dim time As String = If(_use12Hour, clockTime.ToString(StringTable.GetString96()), clockTime.ToString(StringTable.GetString95()))
-        Dim [date] As Object = clockTime.ToString(StringTable.GetString97())
 
         L_CurrentTime.Text = time
-        L_CurrentDate.Text = CStr([date])
+        L_CurrentDate.Text = clockTime.ToString(StringTable.GetString97())
         L_CurrentTimeZone.Text = String.Format(StringTable.GetString98(), shortName)
 
         ' The refresh text is built only after the first program list refresh. Until then the
@@ -982,7 +977,7 @@ Public Class F_Main
             ' give the same span. For example, a refresh 1 d 3 h ago shows only the day count, 1,
             ' in singular form.
             Dim span As TimeSpan = Date.UtcNow - _Downloader.LastProgramRefresh.Value.ToUniversalTime()
-            Dim lastRefresh As Object = StringTable.GetString53()
+            Dim lastRefresh As String = StringTable.GetString53()
 
             ' Only the largest whole unit is shown: days, else hours, else minutes, else the fixed
             ' under-a-minute text. For example, 2 h 40 m shows 2 hours.
@@ -1019,10 +1014,10 @@ Public Class F_Main
                 ' If the next download is overdue, the span is negative and no component is above
                 ' zero, so the text falls through to the seconds branch.
                 Dim refreshSpan As TimeSpan = (nextScheduled.NextDownloadTimeUtc - Date.UtcNow).Value
-                Dim days As Object = refreshSpan.Days.ToString(StringTable.GetString57())
-                Dim hours As Object = refreshSpan.Hours.ToString(StringTable.GetString57())
-                Dim minutes As Object = refreshSpan.Minutes.ToString(StringTable.GetString57())
-                Dim seconds As Object = refreshSpan.Seconds.ToString(StringTable.GetString57())
+                Dim days As String = refreshSpan.Days.ToString(StringTable.GetString57())
+                Dim hours As String = refreshSpan.Hours.ToString(StringTable.GetString57())
+                Dim minutes As String = refreshSpan.Minutes.ToString(StringTable.GetString57())
+                Dim seconds As String = refreshSpan.Seconds.ToString(StringTable.GetString57())
 
                 ' Only the largest non-zero unit and the one below it are shown. For example, 1 d
                 ' 2 h 5 m passes 1 and 2 to the day format. The replacements after each format

@@ -51,7 +51,7 @@ Public Class F_Settings
     ''' never created here.
     ''' </summary>
     Private Function ValidateForm() As Boolean
-        Dim Cancel As Object = False
+        Dim Cancel As Boolean = False
         Dim ErrorMessage As New StringBuilder
 
         If String.IsNullOrWhiteSpace(TB_EvnoDex_UserName.Text) Then
